@@ -23,7 +23,7 @@ Public Class frmAddPlayer
         If bAdd = True Then
             ' Setting DialogResult closes a modal dialog; after a duplicate it stays open for
             ' another name.
-            Me.DialogResult = DialogResult.Yes
+            Me.DialogResult = DialogResult.OK
             Players.AddPlayer(txtBoxName.Text)
         End If
     End Sub
