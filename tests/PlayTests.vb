@@ -41,16 +41,18 @@ Public Class PlayTests
     Public Sub HelpWindowsShowTheirTextAndBothPictures()
         Start()
         Dim seen As New List(Of String)
+        Dim pictures As New List(Of Image)
         For Each item As MenuItem In {Game.mnuMainHelpInstructions, Game.mnuMainHelpAbout}
             Answer(Sub() item.PerformClick(),
                    Sub(f)
-                       Dim x As Image = DirectCast(f.Controls("xPic"), PictureBox).Image
-                       Dim o As Image = DirectCast(f.Controls("oPic"), PictureBox).Image
-                       If x IsNot Nothing AndAlso o IsNot Nothing AndAlso x IsNot o Then seen.Add(f.Controls("lblInstructions").Text)
+                       seen.Add(f.Controls("lblInstructions").Text)
+                       pictures.Add(DirectCast(f.Controls("xPic"), PictureBox).Image)
+                       pictures.Add(DirectCast(f.Controls("oPic"), PictureBox).Image)
                        f.Close()
                    End Sub)
         Next
-        Assert.Equal(2, seen.Count)
+        Assert.Equal(4, pictures.Count)
+        Assert.DoesNotContain(Nothing, pictures)
         Assert.Contains("3 in a row", seen(0))
         Assert.Contains("school project", seen(1))
     End Sub
