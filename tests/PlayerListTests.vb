@@ -95,7 +95,9 @@ Public Class PlayerListTests
 
     <Fact>
     Public Sub ByNameWinsAndLosesReachEveryNamesakeButRemovalOnlyTheFirst()
-        Saved("Ann", "Bob", "Ann")
+        Players.AddPlayer("Ann")
+        Players.AddPlayer("Bob")
+        Players.AddPlayer("Ann")
         Players.AddWin(2)
         Players.AddWin("Ann")
         Players.AddLose("Ann")

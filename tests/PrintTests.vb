@@ -5,7 +5,8 @@ Public Class PrintTests
 
     <Fact>
     Public Sub PrintPlayerListPrintsEveryPlayerWithTheirScore()
-        Saved("Ann", "Bob")
+        Players.AddPlayer("Ann")
+        Players.AddPlayer("Bob")
         Players.AddWin("Ann")
         Players.AddLose("Bob")
         Players.AddLose("Bob")
