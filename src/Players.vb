@@ -57,10 +57,13 @@ Public Class Players
             Dim SerializationObject As System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             SerializationObject = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             SerializationObject.Binder = New PlayerDataBinder
-            If IsNothing(DataStream) = False Then
-                DataFile = DirectCast(SerializationObject.Deserialize(DataStream), InternalData)  'The binary file serealization and it automatically says what type.
-            End If
-            DataStream.Close()
+            Try
+                If IsNothing(DataStream) = False Then
+                    DataFile = DirectCast(SerializationObject.Deserialize(DataStream), InternalData)  'The binary file serealization and it automatically says what type.
+                End If
+            Finally
+                DataStream.Close()  'closed even when the file cannot be read, so a later save can open it.
+            End Try
         End If
     End Sub
 

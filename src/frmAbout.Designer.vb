@@ -45,7 +45,7 @@ Partial Public Class frmAbout
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(216, 23)
         Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Instructions for Tic-Tac-Toe"
+        Me.Label1.Text = "About Tic-Tac-Toe"
         '
         'oPic
         '
@@ -114,9 +114,9 @@ Partial Public Class frmAbout
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.Name = "frmInstructions"
+        Me.Name = "frmAbout"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Instructions"
+        Me.Text = "About"
         Me.ResumeLayout(False)
 
     End Sub

@@ -219,6 +219,7 @@ Public Class frmMain
         End If
 
         addplayer.Close()
+        addplayer.Dispose()
     End Sub
 #End Region
 
@@ -411,11 +412,14 @@ Public Class frmMain
         Next
         'count up the indent
         vertIndent += CInt(printFont.GetHeight + 3)
+        printFont.Dispose()
     End Sub
 #End Region
 
 #Region "Remove Player"
     Private Sub mnuMainEditRemovePlayer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMainEditRemovePlayer.Click
+        ' With no players nothing is selected, so there is no one to remove.
+        If cboPlayers.SelectedIndex = -1 Then Exit Sub
         ' The same player is asked about and then removed: the index is read from cboPlayers both
         ' times.
         If MessageBox.Show("Are you sure you want to remove " & Players.Names(cboPlayers.SelectedIndex) & "?", "Remove " & Players.Names(cboPlayers.SelectedIndex) & "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then

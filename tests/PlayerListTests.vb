@@ -66,6 +66,8 @@ Public Class PlayerListTests
         Assert.Equal(0, Game.cboPlayers.Items.Count)
         Click(Game.row10)
         Assert.Null(Game.row10.Image)
+        ' With no one left to remove, Remove Player asks nothing.
+        Assert.Empty(Answer(Sub() Game.mnuMainEditRemovePlayer.PerformClick()))
     End Sub
 
     <Fact>

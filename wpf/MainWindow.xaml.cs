@@ -32,6 +32,10 @@ namespace Tic_Tac_Toe
         /// value is a cell key of pole.
         /// </summary>
         private Hashtable možnosti = new Hashtable();
+        /// <summary>
+        /// The timer of the computer's pending answer; NováHra stops it.
+        /// </summary>
+        private DispatcherTimer časovač;
 
         public MainWindow()
         {
@@ -119,8 +123,8 @@ namespace Tic_Tac_Toe
                         if (konecHry == 0)
                         {
                             // The computer answers after 300 ms; hraji stays false until Protihráč
-                            // finishes, which blocks further clicks in between.
-                            var časovač = new DispatcherTimer();
+                            // finishes or NováHra drops the move, which blocks further clicks in between.
+                            časovač = new DispatcherTimer();
                             časovač.Interval = new TimeSpan(0, 0, 0, 0, 300);
                             časovač.Tick += Protihráč;
                             časovač.Start();
@@ -396,6 +400,11 @@ namespace Tic_Tac_Toe
                 var rámeček = this.FindName("rámX" + prvníSouřadnice + "Y" + druháSouřadnice) as Border;
                 rámeček.Background = new SolidColorBrush(Colors.White);
             }
+
+            // A computer move still pending from the last round is dropped, and the player moves
+            // first.
+            časovač?.Stop();
+            hraji = true;
 
             // Cleared last, so clicks and hover effects are enabled only after the board is reset.
             konecHry = 0;
