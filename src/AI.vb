@@ -3,10 +3,6 @@ Public Class AI
     'Base AI module
 
     Enum WinModes
-        ''' <summary>
-        ''' CheckRow returns plain integers, so these members must keep this order: PLAYER 0,
-        ''' COMPUTER 1, TIE 2, PLAYING 3.
-        ''' </summary>
         PLAYER
         COMPUTER
         TIE
@@ -17,24 +13,24 @@ Public Class AI
     Public Shared Function CheckForWinner(ByRef MyBoard As Board) As WinModes
 
         ' One result per line of three: indexes 0-2 are rows, 3-5 columns, 6-7 diagonals.
-        Dim ThingArray(7) As WinModes
+        Dim LineResults(7) As WinModes
 
-        ThingArray(0) = CheckRow(MyBoard.Row1(0), MyBoard.Row1(1), MyBoard.Row1(2))
-        ThingArray(1) = CheckRow(MyBoard.Row2(0), MyBoard.Row2(1), MyBoard.Row2(2))
-        ThingArray(2) = CheckRow(MyBoard.Row3(0), MyBoard.Row3(1), MyBoard.Row3(2))
+        LineResults(0) = CheckRow(MyBoard.Row1(0), MyBoard.Row1(1), MyBoard.Row1(2))
+        LineResults(1) = CheckRow(MyBoard.Row2(0), MyBoard.Row2(1), MyBoard.Row2(2))
+        LineResults(2) = CheckRow(MyBoard.Row3(0), MyBoard.Row3(1), MyBoard.Row3(2))
 
         'vertical columns
-        ThingArray(3) = CheckRow(MyBoard.Row1(0), MyBoard.Row2(0), MyBoard.Row3(0))
-        ThingArray(4) = CheckRow(MyBoard.Row1(1), MyBoard.Row2(1), MyBoard.Row3(1))
-        ThingArray(5) = CheckRow(MyBoard.Row1(2), MyBoard.Row2(2), MyBoard.Row3(2))
+        LineResults(3) = CheckRow(MyBoard.Row1(0), MyBoard.Row2(0), MyBoard.Row3(0))
+        LineResults(4) = CheckRow(MyBoard.Row1(1), MyBoard.Row2(1), MyBoard.Row3(1))
+        LineResults(5) = CheckRow(MyBoard.Row1(2), MyBoard.Row2(2), MyBoard.Row3(2))
         'diagonals
-        ThingArray(6) = CheckRow(MyBoard.Row1(0), MyBoard.Row2(1), MyBoard.Row3(2))
-        ThingArray(7) = CheckRow(MyBoard.Row1(2), MyBoard.Row2(1), MyBoard.Row3(0))
+        LineResults(6) = CheckRow(MyBoard.Row1(0), MyBoard.Row2(1), MyBoard.Row3(2))
+        LineResults(7) = CheckRow(MyBoard.Row1(2), MyBoard.Row2(1), MyBoard.Row3(0))
 
         ' The first completed line in that order decides the result; TIE and PLAYING entries are
         ' ignored here.
-        For Each I As WinModes In ThingArray
-            Select Case I
+        For Each Result As WinModes In LineResults
+            Select Case Result
                 Case WinModes.COMPUTER
                     Return WinModes.COMPUTER
                 Case WinModes.PLAYER
@@ -57,14 +53,14 @@ Public Class AI
         ' CheckForWinner acts only on a COMPUTER or PLAYER result, so the other returns here never
         ' change the outcome.
         If r0 = Board.Tiles.COMPUTER And r1 = Board.Tiles.COMPUTER And r2 = Board.Tiles.COMPUTER Then
-            Return 1
+            Return WinModes.COMPUTER
         ElseIf r0 = Board.Tiles.PLAYER And r1 = Board.Tiles.PLAYER And r2 = Board.Tiles.PLAYER Then
-            Return 0
+            Return WinModes.PLAYER
         ElseIf r0 <> Board.Tiles.EMPTY And r1 = Board.Tiles.EMPTY And r2 = Board.Tiles.EMPTY Then
-            Return 2
+            Return WinModes.TIE
         End If
 
-        Return 3
+        Return WinModes.PLAYING
 
     End Function
     'Called when its the AI's turn to move.
