@@ -16,8 +16,8 @@ Partial Class frmMain
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents mnuMain As System.Windows.Forms.MainMenu
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuMainFile As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuMainFileSeparator As System.Windows.Forms.MenuItem
     Friend WithEvents mnuMainFileSavePlayerList As System.Windows.Forms.MenuItem
     Friend WithEvents mnuMainFilePrintPlayerList As System.Windows.Forms.MenuItem
     Friend WithEvents mnuMainFileExit As System.Windows.Forms.MenuItem
@@ -66,10 +66,10 @@ Partial Class frmMain
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(frmMain))
         Me.mnuMain = New System.Windows.Forms.MainMenu
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.mnuMainFile = New System.Windows.Forms.MenuItem
         Me.mnuMainFileSavePlayerList = New System.Windows.Forms.MenuItem
         Me.mnuMainFilePrintPlayerList = New System.Windows.Forms.MenuItem
-        Me.MenuItem4 = New System.Windows.Forms.MenuItem
+        Me.mnuMainFileSeparator = New System.Windows.Forms.MenuItem
         Me.mnuMainFileExit = New System.Windows.Forms.MenuItem
         Me.mnuMainEdit = New System.Windows.Forms.MenuItem
         Me.mnuMainEditAddPlayer = New System.Windows.Forms.MenuItem
@@ -118,13 +118,13 @@ Partial Class frmMain
         '
         'mnuMain
         '
-        Me.mnuMain.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.mnuMainEdit, Me.mnuMainHelp})
+        Me.mnuMain.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuMainFile, Me.mnuMainEdit, Me.mnuMainHelp})
         '
-        'MenuItem1
+        'mnuMainFile
         '
-        Me.MenuItem1.Index = 0
-        Me.MenuItem1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuMainFileSavePlayerList, Me.mnuMainFilePrintPlayerList, Me.MenuItem4, Me.mnuMainFileExit})
-        Me.MenuItem1.Text = "&File"
+        Me.mnuMainFile.Index = 0
+        Me.mnuMainFile.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuMainFileSavePlayerList, Me.mnuMainFilePrintPlayerList, Me.mnuMainFileSeparator, Me.mnuMainFileExit})
+        Me.mnuMainFile.Text = "&File"
         '
         'mnuMainFileSavePlayerList
         '
@@ -136,10 +136,10 @@ Partial Class frmMain
         Me.mnuMainFilePrintPlayerList.Index = 1
         Me.mnuMainFilePrintPlayerList.Text = "&Print Player List"
         '
-        'MenuItem4
+        'mnuMainFileSeparator
         '
-        Me.MenuItem4.Index = 2
-        Me.MenuItem4.Text = "-"
+        Me.mnuMainFileSeparator.Index = 2
+        Me.mnuMainFileSeparator.Text = "-"
         '
         'mnuMainFileExit
         '
