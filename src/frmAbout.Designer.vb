@@ -22,7 +22,7 @@ Partial Public Class frmAbout
     Friend WithEvents xPic As System.Windows.Forms.PictureBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents lblInstructions As System.Windows.Forms.Label
+    Friend WithEvents lblAbout As System.Windows.Forms.Label
     Friend WithEvents lblDeveloper As System.Windows.Forms.Label
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -34,7 +34,7 @@ Partial Public Class frmAbout
         Me.xPic = New System.Windows.Forms.PictureBox
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label3 = New System.Windows.Forms.Label
-        Me.lblInstructions = New System.Windows.Forms.Label
+        Me.lblAbout = New System.Windows.Forms.Label
         Me.lblDeveloper = New System.Windows.Forms.Label
         Me.SuspendLayout()
         '
@@ -83,13 +83,13 @@ Partial Public Class frmAbout
         Me.Label3.TabIndex = 7
         Me.Label3.Text = "Computer"
         '
-        'lblInstructions
+        'lblAbout
         '
-        Me.lblInstructions.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInstructions.Location = New System.Drawing.Point(24, 80)
-        Me.lblInstructions.Name = "lblInstructions"
-        Me.lblInstructions.Size = New System.Drawing.Size(336, 88)
-        Me.lblInstructions.TabIndex = 8
+        Me.lblAbout.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAbout.Location = New System.Drawing.Point(24, 80)
+        Me.lblAbout.Name = "lblAbout"
+        Me.lblAbout.Size = New System.Drawing.Size(336, 88)
+        Me.lblAbout.TabIndex = 8
         '
         'lblDeveloper
         '
@@ -105,7 +105,7 @@ Partial Public Class frmAbout
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.ClientSize = New System.Drawing.Size(378, 175)
         Me.Controls.Add(Me.lblDeveloper)
-        Me.Controls.Add(Me.lblInstructions)
+        Me.Controls.Add(Me.lblAbout)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.oPic)

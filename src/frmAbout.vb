@@ -13,7 +13,7 @@ Public Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The label gets its text here at load, since the designer leaves it blank.
-        Me.lblInstructions.Text = "This Tic-Tac-Toe game was developed by Sam Rivers of riverstudio.example as a school project."
+        Me.lblAbout.Text = "This Tic-Tac-Toe game was developed by Sam Rivers of riverstudio.example as a school project."
     End Sub
 End Class
 End Namespace

@@ -45,7 +45,7 @@ Public Class PlayTests
         For Each item As MenuItem In {Game.mnuMainHelpInstructions, Game.mnuMainHelpAbout}
             Answer(Sub() item.PerformClick(),
                    Sub(f)
-                       seen.Add(f.Controls("lblInstructions").Text)
+                       seen.Add(f.Controls(If(TypeOf f Is frmAbout, "lblAbout", "lblInstructions")).Text)
                        pictures.Add(DirectCast(f.Controls("xPic"), PictureBox).Image)
                        pictures.Add(DirectCast(f.Controls("oPic"), PictureBox).Image)
                        f.Close()
