@@ -167,16 +167,16 @@ namespace Tic_Tac_Toe
             }
             else
             {
-                // možnosti holds 24 entries, so index runs 0–23 and nová = index / 3 visits lines
+                // možnosti holds 24 entries, so index runs 0–23 and možnost = index / 3 visits lines
                 // 0–7, each three times in a row. The first line in that order matching any
                 // pattern decides the move.
                 for (int index = 0; index < možnosti.Count; index++)
                 {
-                    var nová = index / 3;
+                    var možnost = index / 3;
 
-                    var políčko1 = možnosti[nová + "N1"];
-                    var políčko2 = možnosti[nová + "N2"];
-                    var políčko3 = možnosti[nová + "N3"];
+                    var políčko1 = možnosti[možnost + "N1"];
+                    var políčko2 = možnosti[možnost + "N2"];
+                    var políčko3 = možnosti[možnost + "N3"];
 
                     var obsah1 = (int)pole[políčko1];
                     var obsah2 = (int)pole[políčko2];
@@ -186,44 +186,44 @@ namespace Tic_Tac_Toe
                     // last three block the player's line (value 1).
                     if (obsah1 == 2 && obsah2 == 2 && obsah3 == 0)
                     {
-                        var suřadnice = NastavPole(nová, 3);
-                        x = (int)suřadnice[0];
-                        y = (int)suřadnice[1];
+                        var souřadnice = SouřadnicePole(možnost, 3);
+                        x = (int)souřadnice[0];
+                        y = (int)souřadnice[1];
                         break;
                     }
                     else if (obsah1 == 2 && obsah2 == 0 && obsah3 == 2)
                     {
-                        var suřadnice = NastavPole(nová, 2);
-                        x = (int)suřadnice[0];
-                        y = (int)suřadnice[1];
+                        var souřadnice = SouřadnicePole(možnost, 2);
+                        x = (int)souřadnice[0];
+                        y = (int)souřadnice[1];
                         break;
                     }
                     else if (obsah1 == 0 && obsah2 == 2 && obsah3 == 2)
                     {
-                        var suřadnice = NastavPole(nová, 1);
-                        x = (int)suřadnice[0];
-                        y = (int)suřadnice[1];
+                        var souřadnice = SouřadnicePole(možnost, 1);
+                        x = (int)souřadnice[0];
+                        y = (int)souřadnice[1];
                         break;
                     }
                     else if (obsah1 == 1 && obsah2 == 1 && obsah3 == 0)
                     {
-                        var suřadnice = NastavPole(nová, 3);
-                        x = (int)suřadnice[0];
-                        y = (int)suřadnice[1];
+                        var souřadnice = SouřadnicePole(možnost, 3);
+                        x = (int)souřadnice[0];
+                        y = (int)souřadnice[1];
                         break;
                     }
                     else if (obsah1 == 1 && obsah2 == 0 && obsah3 == 1)
                     {
-                        var suřadnice = NastavPole(nová, 2);
-                        x = (int)suřadnice[0];
-                        y = (int)suřadnice[1];
+                        var souřadnice = SouřadnicePole(možnost, 2);
+                        x = (int)souřadnice[0];
+                        y = (int)souřadnice[1];
                         break;
                     }
                     else if (obsah1 == 0 && obsah2 == 1 && obsah3 == 1)
                     {
-                        var suřadnice = NastavPole(nová, 1);
-                        x = (int)suřadnice[0];
-                        y = (int)suřadnice[1];
+                        var souřadnice = SouřadnicePole(možnost, 1);
+                        x = (int)souřadnice[0];
+                        y = (int)souřadnice[1];
                         break;
                     }
                 }
@@ -268,14 +268,14 @@ namespace Tic_Tac_Toe
         }
 
         /// <summary>
-        /// Returns [row, column] of position číslo on line x. It reads single characters, so it
+        /// Returns [row, column] of position číslo on line možnost. It reads single characters, so it
         /// relies on the "X{d}Y{d}" key form with one-digit coordinates; for example "X3Y1" gives
         /// [3, 1].
         /// </summary>
-        private ArrayList NastavPole(int x, int číslo)
+        private ArrayList SouřadnicePole(int možnost, int číslo)
         {
-            string text = (string)možnosti[x + "N" + číslo];
-            string textSouřadnice = (string)možnosti[x + "N" + číslo];
+            string text = (string)možnosti[možnost + "N" + číslo];
+            string textSouřadnice = (string)možnosti[možnost + "N" + číslo];
 
             text = text.Substring(1, 1);
             textSouřadnice = textSouřadnice.Substring(3, 1);
@@ -331,11 +331,11 @@ namespace Tic_Tac_Toe
             // Same 24-step walk as in Protihráč: each of the eight lines is checked three times.
             for (int i = 0; i < možnosti.Count; i++)
             {
-                var nová = i / 3;
+                var možnost = i / 3;
 
-                var políčko1 = možnosti[nová + "N1"];
-                var políčko2 = možnosti[nová + "N2"];
-                var políčko3 = možnosti[nová + "N3"];
+                var políčko1 = možnosti[možnost + "N1"];
+                var políčko2 = možnosti[možnost + "N2"];
+                var políčko3 = možnosti[možnost + "N3"];
 
                 var hodnota1 = (int)pole[políčko1];
                 var hodnota2 = (int)pole[políčko2];
@@ -353,20 +353,20 @@ namespace Tic_Tac_Toe
 
             //pokud se dvě předchozí podmínky neprovedly, tak se ověří, jestli je nějaké prázdné pole v možnostech, 
             // pakliže ne, tak je herní plocha plná a vší se vyhodnotí jako remíza.
-            Boolean b = true;
+            Boolean plno = true;
             // Runs only after no line is complete, so a full board with a winning line counts as a
             // win, not a draw.
-            foreach (DictionaryEntry c in pole)
+            foreach (DictionaryEntry políčko in pole)
             {
-                int hodnota = (int)c.Value;
+                int hodnota = (int)políčko.Value;
                 if (hodnota == 0)
                 {
-                    b = false;
+                    plno = false;
                     break;
                 }
             }
 
-            if (b)
+            if (plno)
             {
                 return 3;
             }
